@@ -940,6 +940,15 @@ Public Class RetrieveMemberDataSetFromMemberIDCompletedEventArgs
     End Property
 End Class
 
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.3752.0")>  _
+Public Delegate Sub RetrieveMemberDataSetFromMemberIDCompletedEventHandler(ByVal sender As Object, ByVal e As RetrieveMemberDataSetFromMemberIDCompletedEventArgs)
+
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.3752.0")>  _
+Public Delegate Sub SearchMemberCompletedEventHandler(ByVal sender As Object, ByVal e As SearchMemberCompletedEventArgs)
+
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.3752.0")>  _
+Public Delegate Sub SearchMemberForCheckReNewMemberCompletedEventHandler(ByVal sender As Object, ByVal e As SearchMemberForCheckReNewMemberCompletedEventArgs)
+
 ''' <summary>
 ''' SearchSummaryPoint results: 0 is the flag, 1 a SummaryPoint_Data, 2 strResultText. The
 ''' property is named memberData as in the member calls, but its type is SummaryPoint_Data, not
@@ -1041,3 +1050,6 @@ Public Class WriteErrorLogFileCompletedEventArgs
         End Get
     End Property
 End Class
+
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.3752.0")>  _
+Public Delegate Sub WriteErrorLogFileCompletedEventHandler(ByVal sender As Object, ByVal e As WriteErrorLogFileCompletedEventArgs)

@@ -976,6 +976,115 @@ End Class
  System.Diagnostics.DebuggerStepThroughAttribute(),  _
  System.ComponentModel.DesignerCategoryAttribute("code"),  _
  System.Xml.Serialization.XmlTypeAttribute([Namespace]:="pRoMiSeSystem")>  _
+Public Class Member_Data
+    
+    Private memberIDField As Integer
+    
+    Private memberCodeField As String
+    
+    Private memberFirstNameField As String
+    
+    Private memberLastNameField As String
+    
+    Private memberMobileField As String
+    
+    Private expireDateField As Date
+    
+    Private activatedField As Integer
+    
+    '''<remarks/>
+    Public Property MemberID() As Integer
+        Get
+            Return Me.memberIDField
+        End Get
+        Set
+            Me.memberIDField = value
+        End Set
+    End Property
+    
+    '''<remarks/>
+    Public Property MemberCode() As String
+        Get
+            Return Me.memberCodeField
+        End Get
+        Set
+            Me.memberCodeField = value
+        End Set
+    End Property
+    
+    '''<remarks/>
+    Public Property MemberFirstName() As String
+        Get
+            Return Me.memberFirstNameField
+        End Get
+        Set
+            Me.memberFirstNameField = value
+        End Set
+    End Property
+    
+    '''<remarks/>
+    Public Property MemberLastName() As String
+        Get
+            Return Me.memberLastNameField
+        End Get
+        Set
+            Me.memberLastNameField = value
+        End Set
+    End Property
+    
+    '''<remarks/>
+    Public Property MemberMobile() As String
+        Get
+            Return Me.memberMobileField
+        End Get
+        Set
+            Me.memberMobileField = value
+        End Set
+    End Property
+    
+    '''<remarks/>
+    Public Property ExpireDate() As Date
+        Get
+            Return Me.expireDateField
+        End Get
+        Set
+            Me.expireDateField = value
+        End Set
+    End Property
+    
+    '''<remarks/>
+    Public Property Activated() As Integer
+        Get
+            Return Me.activatedField
+        End Get
+        Set
+            Me.activatedField = value
+        End Set
+    End Property
+End Class
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3752.0"),  _
+ System.SerializableAttribute(),  _
+ System.Xml.Serialization.XmlTypeAttribute([Namespace]:="pRoMiSeSystem")>  _
+Public Enum SearchMemberBy
+    
+    '''<remarks/>
+    MemberCode
+    
+    '''<remarks/>
+    MemberMobile
+    
+    '''<remarks/>
+    MemberName
+End Enum
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3752.0"),  _
+ System.SerializableAttribute(),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.DesignerCategoryAttribute("code"),  _
+ System.Xml.Serialization.XmlTypeAttribute([Namespace]:="pRoMiSeSystem")>  _
 Public Class PrepaidInfo_Data
     
     ''' <summary>
