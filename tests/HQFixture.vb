@@ -1,7 +1,3 @@
-Imports System.Diagnostics
-Imports System.Net
-Imports System.Net.Sockets
-
 ''' <summary>
 ''' Starts the built stand-in HQ service with mono on a free localhost port, waits until it
 ''' answers, and ends it after the tests of the HQ collection.

@@ -1,6 +1,3 @@
-Imports System.Net.Sockets
-Imports System.Reflection
-
 ''' <summary>The member jobs, through Service against the stand-in HQ service.</summary>
 <Collection("HQ")>
 Public Class MemberTests

@@ -1,9 +1,5 @@
 ' Stand-in for the HQ web service: the object that lives in the ASP.NET application domain and
 ' runs one request through HttpRuntime for the listener in Program.vb.
-Imports System.IO
-Imports System.Threading
-Imports System.Web
-Imports System.Web.Hosting
 
 Public Class Gateway
     Inherits MarshalByRefObject

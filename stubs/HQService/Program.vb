@@ -1,10 +1,5 @@
 ' Stand-in for the HQ web service: hosts Mono's ASP.NET in this process and feeds it the requests
 ' that an HttpListener receives, so that Service.asmx answers SOAP calls.
-Imports System.IO
-Imports System.Net
-Imports System.Threading
-Imports System.Web
-Imports System.Web.Hosting
 
 Module Program
 

@@ -1,13 +1,5 @@
 ' Stand-in for the HQ web service: answers every operation of the library's Service client with
 ' the same names, parameters and XML namespace, from what the call sent and from the Store.
-Imports System.Data
-Imports System.Globalization
-Imports System.IO
-Imports System.Web
-Imports System.Web.Script.Serialization
-Imports System.Web.Services
-Imports System.Xml.Serialization
-Imports ClspRoMiSeForWeb.WSV6
 
 <WebService([Namespace]:="pRoMiSeSystem")>
 Public Class Service

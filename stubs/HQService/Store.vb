@@ -1,9 +1,5 @@
 ' Stand-in for the HQ web service: the one in-memory DataSet that the stand-in keeps for the life
 ' of the process, and the helpers that move rows between it and the library's data classes.
-Imports System.Data
-Imports System.Globalization
-Imports System.Reflection
-Imports ClspRoMiSeForWeb.WSV6
 
 Public Module Store
 
