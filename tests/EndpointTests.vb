@@ -1,4 +1,4 @@
-''' <summary>Where a new client points and when it sends the default credentials; no server.</summary>
+''' <summary>Where a new client points, when it sends the default credentials, and a call that fails; no server.</summary>
 Public Class EndpointTests
 
     Private Const SettingUrl As String = "http://localhost:8080/Service.asmx"
@@ -29,5 +29,16 @@ Public Class EndpointTests
         Dim client As New Service()
         Assert.Throws(Of UriFormatException)(Sub() client.Url = "Service.asmx")
         Assert.Equal(SettingUrl, client.Url)
+    End Sub
+
+    <Fact>
+    Public Sub FailedBlockingCallThrowsAndLeavesTheByRefValues()
+        Dim client As New Service()
+        client.Url = "http://localhost:" & HQFixture.FreePort() & "/Service.asmx"
+        Dim ds As New DataSet("branch")
+        Dim text As String = "before"
+        Assert.Throws(Of WebException)(Function() client.ImportDataCRMToHQ(ds, text))
+        Assert.Equal("branch", ds.DataSetName)
+        Assert.Equal("before", text)
     End Sub
 End Class
