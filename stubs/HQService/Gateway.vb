@@ -24,7 +24,6 @@ Public Class Gateway
         Inherits SimpleWorkerRequest
 
         Private ReadOnly verb As String
-        Private ReadOnly path As String
         Private ReadOnly headers As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
         Private ReadOnly body() As Byte
         Public ReadOnly Output As New MemoryStream()
@@ -35,7 +34,6 @@ Public Class Gateway
         Public Sub New(ByVal verb As String, ByVal path As String, ByVal query As String, ByVal headers() As String, ByVal body() As Byte)
             MyBase.New(path.TrimStart("/"c), query, TextWriter.Null)
             Me.verb = verb
-            Me.path = path
             Me.body = body
             For i As Integer = 0 To headers.Length - 2 Step 2
                 Me.headers(headers(i)) = headers(i + 1)
