@@ -35,6 +35,8 @@ Public Class MemberTests
         Assert.Equal({201, 202}, found.Select(Function(m) m.MemberID).OrderBy(Function(id) id))
         Assert.Equal(2, ds.Tables("Member_Data").Rows.Count)
         Assert.Equal("Found 2 members whose MemberName contains 'zar'.", text)
+        Assert.True(client.SearchMember(SearchMemberBy.MemberName, "pim zaro", found, ds, text))
+        Assert.Equal(202, found.Single().MemberID)
         Assert.True(client.SearchMember(SearchMemberBy.MemberMobile, "0722", found, ds, text))
         Assert.Equal(2, found.Length)
         Assert.True(client.SearchMemberForCheckReNewMember(SearchMemberBy.MemberCode, "S203", found, ds, text))
@@ -86,6 +88,8 @@ Public Class MemberTests
         Assert.False(client.ActivateMember(0, "A401", Nothing, 1, "S01", "Shop one", member, ds, text))
         Assert.Equal("Member A401 is already activated.", text)
         Assert.True(client.GetNotActivateMember(0, "A402", Nothing, "2026-12-15", False, False, 1, member, ds, text))
+        client.AddUpdateMembersAtHQ(1, 0, DataSetOf("Member_Data", {"MemberID", "MemberCode"}, {403, "A403"}), text)
+        Assert.True(client.ActivateMember(0, "A403", Nothing, 1, "S01", "Shop one", member, ds, text))
     End Sub
 
     <Fact>

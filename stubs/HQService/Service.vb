@@ -48,7 +48,7 @@ Public Class Service
             Return False
         End If
         Dim columns() As String = If(searchBy = SearchMemberBy.MemberName, {"MemberFirstName", "MemberLastName"}, {searchBy.ToString()})
-        Dim found() As DataRow = Store.Rows("Member_Data", Function(r) columns.Any(Function(c) Convert.ToString(r(c)).IndexOf(paramSearch, StringComparison.OrdinalIgnoreCase) >= 0))
+        Dim found() As DataRow = Store.Rows("Member_Data", Function(r) String.Join(" ", columns.Select(Function(c) r(c))).IndexOf(paramSearch, StringComparison.OrdinalIgnoreCase) >= 0)
         If found.Length = 0 Then
             strResultText = String.Format("No member whose {0} contains '{1}'.", searchBy, paramSearch)
             Return False
@@ -302,7 +302,8 @@ Public Class Service
 
     ''' <summary>
     ''' The member whose MemberCode (searchBy 0) or MemberMobile (1) is the value given. With
-    ''' notActivated only a member whose Activated is 0 answers; activate then sets it to 1.
+    ''' notActivated only a member whose Activated is 0 or was never sent answers; activate then
+    ''' sets it to 1.
     ''' </summary>
     Private Function FindMember(ByVal searchBy As Integer, ByVal memberCode As String, ByVal memberMobile As String, ByVal notActivated As Boolean, ByVal activate As Boolean, ByRef memberData As Member_Data, ByRef dsMemberData As DataSet, ByRef strResultText As String) As Boolean
         memberData = Nothing
@@ -318,7 +319,7 @@ Public Class Service
                 strResultText = String.Format("No member with {0} {1}.", column, value)
                 Return False
             End If
-            If notActivated AndAlso Not Store.Has(found(0), "Activated", 0) Then
+            If notActivated AndAlso Not (IsDBNull(found(0)("Activated")) OrElse Store.Has(found(0), "Activated", 0)) Then
                 strResultText = String.Format("Member {0} is already activated.", value)
                 Return False
             End If
