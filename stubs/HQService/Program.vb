@@ -41,6 +41,9 @@ Module Program
             If contentType IsNot Nothing Then context.Response.ContentType = contentType
             context.Response.ContentLength64 = output.Length
             context.Response.OutputStream.Write(output, 0, output.Length)
+        Catch ex As IOException
+            ' The caller hung up while its answer was being read or sent: there is no one to tell.
+            Console.Error.WriteLine(ex.Message)
         Catch ex As Exception
             Console.Error.WriteLine(ex)
             context.Response.StatusCode = 500
