@@ -1,4 +1,4 @@
-''' <summary>The member jobs, through Service against the stand-in HQ service.</summary>
+''' <summary>The member operations, through Service against the stand-in HQ service.</summary>
 <Collection("HQ")>
 Public Class MemberTests
 

@@ -1,4 +1,4 @@
-''' <summary>The prepaid, package, version, news, sync, voucher and log jobs, against the stand-in.</summary>
+''' <summary>The prepaid, package, version, news, sync, voucher and log operations, against the stand-in.</summary>
 <Collection("HQ")>
 Public Class OperationTests
 
